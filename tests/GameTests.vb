@@ -15,9 +15,7 @@ Public Class GameTests
     <Fact>
     Sub FlatGameTakesTurnsAndAnnouncesXsWinAndACatsGame()
         Using p As New Player("No")
-            For Each cell In {0, 3, 1, 4}
-                p.Click(cell)
-            Next
+            p.Play(0, 3, 1, 4)
             Assert.Equal("XX-OO----", p.Board())
             p.Answer("OK")
             p.Click(2)
@@ -25,9 +23,7 @@ Public Class GameTests
         End Using
         Using p As New Player("No")
             p.Answer("OK")
-            For Each cell In {0, 1, 2, 4, 3, 5, 7, 6, 8}
-                p.Click(cell)
-            Next
+            p.Play(0, 1, 2, 4, 3, 5, 7, 6, 8)
             Assert.Equal("XOXXOOOXX", p.Board())
             Assert.Equal({Ask, "CATS GAME: Well, well, I guess this is a Cats game"}, p.Said)
         End Using
@@ -36,9 +32,7 @@ Public Class GameTests
     <Fact>
     Sub SolidGameTakesTurnsOnTwentySevenCellsAndWinsThroughTheLayers()
         Using p As New Player("Yes")
-            For Each cell In {0, 1, 13, 2}
-                p.Click(cell)
-            Next
+            p.Play(0, 1, 13, 2)
             Assert.Equal("XOO----------X-------------", p.Board())
             p.Answer("OK")
             p.Click(26)
@@ -52,13 +46,11 @@ Public Class GameTests
             p.Click(0)
             p.Answer("Yes")
             p.Menu("&New Game")
-            p.ThreeD = True
             Assert.Equal(New String("-"c, 27), p.Board())
             p.Click(26)
             Assert.Equal(New String("-"c, 26) & "X", p.Board())
             p.Answer("No")
             p.Keys(Keys.Control Or Keys.N)
-            p.ThreeD = False
             p.Click(1)
             Assert.Equal("-X-------", p.Board())
             Assert.Equal({Ask, Ask, Ask}, p.Said)
@@ -103,9 +95,7 @@ Public Class GameTests
     Sub OsWinIsAnnouncedAndBlocksMovesUntilNewGame()
         Using p As New Player("No")
             p.Answer("OK")
-            For Each cell In {0, 3, 1, 4, 8, 5, 2}
-                p.Click(cell)
-            Next
+            p.Play(0, 3, 1, 4, 8, 5, 2)
             Assert.Equal({Ask, "We have a Winner: Congradulations O is the winner!!"}, p.Said)
             Assert.Equal("XX-OOO--X", p.Board())
             p.Answer("No")

@@ -8,13 +8,13 @@ Public Class Player
 
     Public ReadOnly Game As New frmTicTacToe
     Public ReadOnly Said As New List(Of String)
-    Public ThreeD As Boolean
+    ''' <summary>Follows the last answer to the game's question about 3 dimensions.</summary>
+    Private ThreeD As Boolean
     Private ReadOnly Answers As New Queue(Of String)
     Private WithEvents Clock As New Timer With {.Interval = 20}
 
     Public Sub New(mode As String)
         Answer(mode)
-        ThreeD = mode = "Yes"
         Clock.Start()
         Game.Show()
         Game.Refresh()
@@ -33,6 +33,7 @@ Public Class Player
             Dim text = box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
             Said.Add(box.Text & ": " & If(text Is Nothing, "", text.GetValue(box)))
             Dim wanted = If(Answers.Count > 0, Answers.Dequeue(), "")
+            If box.Text = "Welcome" Then ThreeD = wanted = "Yes"
             Dim buttons = box.Controls.OfType(Of Button)()
             Dim pressed = If(buttons.FirstOrDefault(Function(b) b.Text = wanted), buttons.First())
             pressed.PerformClick()
@@ -43,6 +44,12 @@ Public Class Player
     Public Sub Click(cell As Integer, Optional button As MouseButtons = MouseButtons.Left)
         Dim r = Square(cell)
         Press(button, r.X + r.Width \ 2, r.Y + r.Height \ 2)
+    End Sub
+
+    Public Sub Play(ParamArray cells() As Integer)
+        For Each cell In cells
+            Click(cell)
+        Next
     End Sub
 
     Public Sub Press(button As MouseButtons, x As Integer, y As Integer)
