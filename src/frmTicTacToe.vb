@@ -157,9 +157,9 @@ Partial Public Class frmTicTacToe
                     ' This runs on every paint, so the outline stays after the message box closes
                     ' and on later repaints.
                     bWinner = True
-                    gr.DrawRectangle(pGreen, rectGameSquares(nWinners(A, 0)).X + 4, rectGameSquares(nWinners(A, 0)).Y - 4, nSquareHeight, nSquareWidth)
-                    gr.DrawRectangle(pGreen, rectGameSquares(nWinners(A, 1)).X + 4, rectGameSquares(nWinners(A, 1)).Y - 4, nSquareHeight, nSquareWidth)
-                    gr.DrawRectangle(pGreen, rectGameSquares(nWinners(A, 2)).X + 4, rectGameSquares(nWinners(A, 2)).Y - 4, nSquareHeight, nSquareWidth)
+                    gr.DrawRectangle(pGreen, rectGameSquares(nWinners(A, 0)).X + 4, rectGameSquares(nWinners(A, 0)).Y - 4, nSquareWidth, nSquareHeight)
+                    gr.DrawRectangle(pGreen, rectGameSquares(nWinners(A, 1)).X + 4, rectGameSquares(nWinners(A, 1)).Y - 4, nSquareWidth, nSquareHeight)
+                    gr.DrawRectangle(pGreen, rectGameSquares(nWinners(A, 2)).X + 4, rectGameSquares(nWinners(A, 2)).Y - 4, nSquareWidth, nSquareHeight)
                 End If
             Next
             'Check for a full board of xo's with no winner, aka a tie.
@@ -290,9 +290,9 @@ Partial Public Class frmTicTacToe
             For A As Int32 = 0 To 48
                 If (nGameBoard3(nWinners3(A, 0)) = 1 AndAlso nGameBoard3(nWinners3(A, 1)) = 1 AndAlso nGameBoard3(nWinners3(A, 2)) = 1) OrElse (nGameBoard3(nWinners3(A, 0)) = 2 AndAlso nGameBoard3(nWinners3(A, 1)) = 2 AndAlso nGameBoard3(nWinners3(A, 2)) = 2 AndAlso bWinner = True) Then
                     bWinner = True
-                    gr.DrawRectangle(pGreen3, rectGameSquares3(nWinners3(A, 0)).X + 3, rectGameSquares3(nWinners3(A, 0)).Y - 3, nSquareHeight, nSquareWidth)
-                    gr.DrawRectangle(pGreen3, rectGameSquares3(nWinners3(A, 1)).X + 3, rectGameSquares3(nWinners3(A, 1)).Y - 3, nSquareHeight, nSquareWidth)
-                    gr.DrawRectangle(pGreen3, rectGameSquares3(nWinners3(A, 2)).X + 3, rectGameSquares3(nWinners3(A, 2)).Y - 3, nSquareHeight, nSquareWidth)
+                    gr.DrawRectangle(pGreen3, rectGameSquares3(nWinners3(A, 0)).X + 3, rectGameSquares3(nWinners3(A, 0)).Y - 3, nSquareWidth, nSquareHeight)
+                    gr.DrawRectangle(pGreen3, rectGameSquares3(nWinners3(A, 1)).X + 3, rectGameSquares3(nWinners3(A, 1)).Y - 3, nSquareWidth, nSquareHeight)
+                    gr.DrawRectangle(pGreen3, rectGameSquares3(nWinners3(A, 2)).X + 3, rectGameSquares3(nWinners3(A, 2)).Y - 3, nSquareWidth, nSquareHeight)
                 End If
             Next
             'Check for a full board of xo's with no winner, aka a tie.

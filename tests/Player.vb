@@ -84,7 +84,8 @@ Public Class Player
         Using b As New Bitmap(Game.ClientSize.Width, Game.ClientSize.Height)
             Game.DrawToBitmap(b, New Rectangle(Point.Empty, Game.ClientSize))
             For cell = 0 To If(ThreeD, 26, 8)
-                Dim r = Square(cell), piece = "-"
+                ' A cell's rounded size may reach a pixel past the window's edge.
+                Dim r = Rectangle.Intersect(Square(cell), New Rectangle(Point.Empty, b.Size)), piece = "-"
                 For x = r.Left To r.Right - 1
                     For y = r.Top To r.Bottom - 1
                         Dim c = b.GetPixel(x, y).ToArgb()
