@@ -16,7 +16,7 @@ Partial Public Class frmTicTacToe
     Friend WithEvents MenuItem1 As System.Windows.Forms.MenuItem
     Friend WithEvents MnuItmExit As System.Windows.Forms.MenuItem
     Friend WithEvents MenuItem2 As System.Windows.Forms.MenuItem
-    Friend WithEvents MenuItem3 As System.Windows.Forms.MenuItem
+    Friend WithEvents MnuItmAbout As System.Windows.Forms.MenuItem
     Private components As System.ComponentModel.IContainer
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.  
@@ -26,13 +26,13 @@ Partial Public Class frmTicTacToe
         Me.cntxtMnuTicTacToe = New System.Windows.Forms.ContextMenu
         Me.MnuItmNewGame = New System.Windows.Forms.MenuItem
         Me.MenuItem2 = New System.Windows.Forms.MenuItem
-        Me.MenuItem3 = New System.Windows.Forms.MenuItem
+        Me.MnuItmAbout = New System.Windows.Forms.MenuItem
         Me.MenuItem1 = New System.Windows.Forms.MenuItem
         Me.MnuItmExit = New System.Windows.Forms.MenuItem
         '
         'cntxtMnuTicTacToe
         '
-        Me.cntxtMnuTicTacToe.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.MnuItmNewGame, Me.MenuItem2, Me.MenuItem3, Me.MenuItem1, Me.MnuItmExit})
+        Me.cntxtMnuTicTacToe.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.MnuItmNewGame, Me.MenuItem2, Me.MnuItmAbout, Me.MenuItem1, Me.MnuItmExit})
         '
         'MnuItmNewGame
         '
@@ -45,10 +45,10 @@ Partial Public Class frmTicTacToe
         Me.MenuItem2.Index = 1
         Me.MenuItem2.Text = "-"
         '
-        'MenuItem3
+        'MnuItmAbout
         '
-        Me.MenuItem3.Index = 2
-        Me.MenuItem3.Text = "&About"
+        Me.MnuItmAbout.Index = 2
+        Me.MnuItmAbout.Text = "&About"
         '
         'MenuItem1
         '

@@ -416,10 +416,9 @@ Partial Public Class frmTicTacToe
     End Sub
 
     ''' <summary>
-    ''' MenuItem3 is the About entry of the context menu. ShowDialog(Me) blocks this form until the
-    ''' box closes.
+    ''' ShowDialog(Me) blocks this form until the About box closes.
     ''' </summary>
-    Private Sub MenuItem3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem3.Click
+    Private Sub MnuItmAbout_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuItmAbout.Click
         'Show the About Box
         Dim frmAbout As New frmAbout
         frmAbout.ShowDialog(Me)
