@@ -369,10 +369,10 @@ Partial Public Class frmTicTacToe
             nGameBoard3(X) = 0
         Next
         'Ask if they want to play on 2Dimensions or 3Dimensions
-        Dim bShouldWePlay2D As DialogResult = MessageBox.Show("Would you like to try Tic Tac Toe in 3 dimensions?", "Welcome", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
+        Dim drShouldWePlay3D As DialogResult = MessageBox.Show("Would you like to try Tic Tac Toe in 3 dimensions?", "Welcome", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
         'Get the Answer and set it, NO = 2D True
         'YES = 2D False
-        If bShouldWePlay2D = DialogResult.Yes Then
+        If drShouldWePlay3D = DialogResult.Yes Then
             ' b2Dimensions starts as True, so only the Yes answer needs handling at load.
             b2Dimensions = False
         End If
@@ -400,10 +400,10 @@ Partial Public Class frmTicTacToe
             nGameBoard3(X) = 0
         Next
         'Ask if they want to play on 2Dimensions or 3Dimensions
-        Dim bShouldWePlay2D As DialogResult = MessageBox.Show("Would you like to try Tic Tac Toe in 3 dimensions?", "Welcome", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
+        Dim drShouldWePlay3D As DialogResult = MessageBox.Show("Would you like to try Tic Tac Toe in 3 dimensions?", "Welcome", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
         'Get the Answer and set it, NO = 2D True
         'YES = 2D False
-        If bShouldWePlay2D = DialogResult.Yes Then
+        If drShouldWePlay3D = DialogResult.Yes Then
             b2Dimensions = False
         Else
             ' Needed here, unlike in Load, because the previous game may have been
