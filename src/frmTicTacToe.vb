@@ -153,7 +153,7 @@ Partial Public Class frmTicTacToe
             Next
             'Highlight the winning squares
             For A As Int32 = 0 To 7
-                If (nGameBoard(nWinners3(A, 0)) = 1 AndAlso nGameBoard(nWinners(A, 1)) = 1 AndAlso nGameBoard(nWinners(A, 2)) = 1) OrElse (nGameBoard(nWinners(A, 0)) = 2 AndAlso nGameBoard(nWinners(A, 1)) = 2 AndAlso nGameBoard(nWinners(A, 2)) = 2 AndAlso bWinner = True) Then
+                If (nGameBoard(nWinners(A, 0)) = 1 AndAlso nGameBoard(nWinners(A, 1)) = 1 AndAlso nGameBoard(nWinners(A, 2)) = 1) OrElse (nGameBoard(nWinners(A, 0)) = 2 AndAlso nGameBoard(nWinners(A, 1)) = 2 AndAlso nGameBoard(nWinners(A, 2)) = 2 AndAlso bWinner = True) Then
                     ' This runs on every paint, so the outline stays after the message box closes
                     ' and on later repaints.
                     bWinner = True
